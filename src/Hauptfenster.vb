@@ -123,7 +123,7 @@ Public Class Hauptfenster
         Label39.Text = Spielerdaten(Reihe).Name
         Label40.Text = "Punkte: 0"
         Label41.Text = "Zeit: 00 S 00 H"
-        PictureBox1.Image = Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\galgen\galgen00.jpg")
+        PictureBox1.Image = Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/galgen/galgen00.jpg")
 
         GroupBox1.BackColor = Spielerdaten(Reihe).Farbe
         For i = 1 To 37
@@ -307,7 +307,7 @@ Public Class Hauptfenster
                 End If
                 Label1.Text = RateWort & " (" & Len(RateWort) & ")"
                 Label40.Text = "Punkte: " & Punkte
-                PictureBox1.Image = Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\galgen\galgen" & Format(Fehler, "0#") & ".jpg")
+                PictureBox1.Image = Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/galgen/galgen" & Format(Fehler, "0#") & ".jpg")
         End Select
     End Sub
     ''' <summary>
@@ -694,7 +694,7 @@ Public Class Hauptfenster
         End If
         Label1.Text = RateWort & " (" & Len(RateWort) & ")"
         Label40.Text = "Punkte: " & Punkte
-        PictureBox1.Image = Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\galgen\galgen" & Format(Fehler, "0#") & ".jpg")
+        PictureBox1.Image = Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/galgen/galgen" & Format(Fehler, "0#") & ".jpg")
 
         ' This sets a new random delay for the next guess. Timer2 is stopped only at round end or
         ' by Button1 and Button3.
@@ -760,7 +760,7 @@ Public Class Hauptfenster
             End If
             Label1.Text = RateWort & " (" & Len(RateWort) & ")"
             Label40.Text = "Punkte: " & Punkte
-            PictureBox1.Image = Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "\galgen\galgen" & Format(Fehler, "0#") & ".jpg")
+            PictureBox1.Image = Drawing.Image.FromFile(My.Application.Info.DirectoryPath & "/galgen/galgen" & Format(Fehler, "0#") & ".jpg")
         End If
 
     End Sub
