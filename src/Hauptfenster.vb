@@ -238,7 +238,6 @@ Public Class Hauptfenster
                 If Not Ok Then
                     Timer1.Enabled = False
                     LoginForm1.ShowDialog()
-                    Timer1.Enabled = True
                 End If
                 RegZeit = 600
             End If
