@@ -310,8 +310,7 @@ Public Class Hauptfenster
         End Select
     End Sub
     ''' <summary>
-    ''' Letter scores are added per hit and subtracted per miss. Characters not listed score 0,
-    ''' including "Ñ", which Timer2 can draw.
+    ''' Letter scores are added per hit and subtracted per miss. Characters not listed score 0.
     ''' </summary>
     Function BuchstabenWert(Buchstabe As Char) As Integer
         Select Case Buchstabe
@@ -339,7 +338,7 @@ Public Class Hauptfenster
                 BuchstabenWert = 15
             Case "À", "à"
                 BuchstabenWert = 18
-            Case "'", "È", "è"
+            Case "'", "È", "è", "Ñ", "ñ"
                 BuchstabenWert = 20
             Case Else
                 BuchstabenWert = 0
