@@ -348,7 +348,7 @@ Public Class Hauptfenster
         Dim Start As Integer
         If ImSpiel Then
             Dim Passw As Integer
-            Passw = MsgBox("Wenn Sie den nächsten Spieler aufrufen, ohne den Durchgang beendet zu haben, wird dieser als 'Gehängt' gewertet. Trotzdem zum nächsten Spieler wechseln?", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, "Galgenmännchen")
+            Passw = MsgBox("Wenn Sie den nächsten Spieler aufrufen, ohne den Durchgang beendet zu haben, wird dieser als 'Gehängt' gewertet. Trotzdem zum nächsten Spieler wechseln?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Galgenmännchen")
             If Passw = vbYes Then
                 For Start = 1 To Len(RestWort)
                     ' Abandoning a round charges the value of every unrevealed character before
@@ -771,7 +771,7 @@ Public Class Hauptfenster
         Dim Start As Integer
         If ImSpiel Then
             Dim Passw As Integer
-            Passw = MsgBox("Wenn Sie das Spiel beenden, ohne den Durchgang beendet zu haben, wird dieser als 'Gehängt' gewertet. Trotzdem das Spiel beenden?", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical Or MsgBoxStyle.Question, "Galgenmännchen")
+            Passw = MsgBox("Wenn Sie das Spiel beenden, ohne den Durchgang beendet zu haben, wird dieser als 'Gehängt' gewertet. Trotzdem das Spiel beenden?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Galgenmännchen")
             If Passw = vbYes Then
                 For Start = 1 To Len(RestWort)
                     If Mid(RestWort, Start, 1) <> ChrW(&H7F) Then Punkte -= BuchstabenWert(Mid(RestWort, Start, 1))

@@ -155,8 +155,14 @@ Public Class Spieltests
 
         Dim Offen = CStr(Feld(H, "RestWort")).Where(Function(Z) Z <> ChrW(&H7F)).Sum(Function(Z) H.BuchstabenWert(Z))
         Dim Punkte As Integer = Feld(H, "Punkte")
-        Antworten(Sub(F) F.DialogResult = DialogResult.Yes)
+        ' Mono's message box keeps its icon in alert_type.
+        Dim Symbol As Object = Nothing
+        Antworten(Sub(F)
+                      Symbol = Feld(F, "alert_type")
+                      F.DialogResult = DialogResult.Yes
+                  End Sub)
         H.Button1.PerformClick()
+        Assert.Equal("Question", Symbol.ToString)
         Assert.Equal(CStr(Punkte - Offen), IniWert("Savegame.ini", "Platz1", "Punkte"))
         Assert.Equal("Bert", H.Label39.Text)
         Assert.Equal("Punkte: 0", H.Label40.Text)
@@ -180,8 +186,13 @@ Public Class Spieltests
         Dim H = Starten("Anna")
         Warten(Function() False, 1.2)
         Dim Offen = CStr(Feld(H, "RestWort")).Sum(Function(Z) H.BuchstabenWert(Z))
-        Antworten(Sub(F) F.DialogResult = DialogResult.Yes, Sub(Info) Info.Close())
+        Dim Symbol As Object = Nothing
+        Antworten(Sub(F)
+                      Symbol = Feld(F, "alert_type")
+                      F.DialogResult = DialogResult.Yes
+                  End Sub, Sub(Info) Info.Close())
         H.Button3.PerformClick()
+        Assert.Equal("Question", Symbol.ToString)
         Assert.True(H.IsDisposed)
         Assert.True(Formulare.Startfenster.Visible)
         Assert.Equal(CStr(-Offen), IniWert("Savegame.ini", "Platz1", "Punkte"))
