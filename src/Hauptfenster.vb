@@ -347,9 +347,7 @@ Public Class Hauptfenster
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim Start As Integer
         If ImSpiel Then
-            Dim Passw As Integer
-            Passw = MsgBox("Wenn Sie den nächsten Spieler aufrufen, ohne den Durchgang beendet zu haben, wird dieser als 'Gehängt' gewertet. Trotzdem zum nächsten Spieler wechseln?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Galgenmännchen")
-            If Passw = vbYes Then
+            If MsgBox("Wenn Sie den nächsten Spieler aufrufen, ohne den Durchgang beendet zu haben, wird dieser als 'Gehängt' gewertet. Trotzdem zum nächsten Spieler wechseln?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Galgenmännchen") = vbYes Then
                 For Start = 1 To Len(RestWort)
                     ' Abandoning a round charges the value of every unrevealed character before
                     ' the result is saved. For example, a remaining "AB" costs 1 + 3 = 4 points.
@@ -770,9 +768,7 @@ Public Class Hauptfenster
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Dim Start As Integer
         If ImSpiel Then
-            Dim Passw As Integer
-            Passw = MsgBox("Wenn Sie das Spiel beenden, ohne den Durchgang beendet zu haben, wird dieser als 'Gehängt' gewertet. Trotzdem das Spiel beenden?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Galgenmännchen")
-            If Passw = vbYes Then
+            If MsgBox("Wenn Sie das Spiel beenden, ohne den Durchgang beendet zu haben, wird dieser als 'Gehängt' gewertet. Trotzdem das Spiel beenden?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Galgenmännchen") = vbYes Then
                 For Start = 1 To Len(RestWort)
                     If Mid(RestWort, Start, 1) <> ChrW(&H7F) Then Punkte -= BuchstabenWert(Mid(RestWort, Start, 1))
                 Next
