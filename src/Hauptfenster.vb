@@ -370,19 +370,19 @@ Public Class Hauptfenster
     ''' match exactly, so equal names from different games share a row.
     ''' </summary>
     Sub Punktespeichern()
-        ' This local Spieler hides the field of the same name.
-        Dim Spieler As String
-        Dim Letzte As String
-        Dim deleteZeit As String
-        Dim deletePunkte As String
-        Dim deleteName As String
+        Dim PlatzName As String
+        Dim ZeitText As String
+        Dim VorZeit As String
+        Dim VorPunkte As String
+        Dim VorName As String
         Dim NachName As String
-        Dim ZeitAdd As String
+        Dim NachPunkte As String
+        Dim NachZeit As String
         Dim Start As Integer
-        Dim Delete As Integer
+        Dim Platz As Integer
         Dim SpielstaendeMax As Integer
-        Dim VorZeit As Double
-        Dim NachZeit As Double
+        Dim VorQuote As Double
+        Dim NachQuote As Double
         Dim StringPos As Integer
         Ini.Pfad = My.Application.Info.DirectoryPath & "\data\Savegame.ini"
         SpielstaendeMax = Val(Ini.WertLesen("Spielstände", "Max", "", 1024))
@@ -390,8 +390,8 @@ Public Class Hauptfenster
         Dim Gefunden As Boolean
         Gefunden = False
         For Start = 1 To SpielstaendeMax
-            Spieler = Ini.WertLesen("Platz" & Start, "Name", "", 1024)
-            If Spieler = Spielerdaten(Reihe).Name Then
+            PlatzName = Ini.WertLesen("Platz" & Start, "Name", "", 1024)
+            If PlatzName = Spielerdaten(Reihe).Name Then
                 Dim GesamtPunkte As Integer
                 Dim ZeitDauer As Double
                 Dim ZeitString As String
@@ -420,30 +420,30 @@ Public Class Hauptfenster
         ' neighbour comparisons, each read straight from the INI file. Swaps copy the stored
         ' strings, so their format is kept.
         For Start = 1 To SpielstaendeMax
-            For Delete = 1 To SpielstaendeMax - 1
-                deleteZeit = Ini.WertLesen("Platz" & Delete, "Zeit", "", 1024)
-                deletePunkte = Ini.WertLesen("Platz" & Delete, "Punkte", "", 1024)
-                deleteName = Ini.WertLesen("Platz" & Delete, "Name", "", 1024)
-                Letzte = deleteZeit
-                StringPos = InStr(Letzte, ",")
-                If StringPos <> 0 Then Mid(Letzte, StringPos, 1) = "."
+            For Platz = 1 To SpielstaendeMax - 1
+                VorZeit = Ini.WertLesen("Platz" & Platz, "Zeit", "", 1024)
+                VorPunkte = Ini.WertLesen("Platz" & Platz, "Punkte", "", 1024)
+                VorName = Ini.WertLesen("Platz" & Platz, "Name", "", 1024)
+                ZeitText = VorZeit
+                StringPos = InStr(ZeitText, ",")
+                If StringPos <> 0 Then Mid(ZeitText, StringPos, 1) = "."
                 ' A zero time gives Infinity, or NaN when the points are zero as well. Comparisons
                 ' with NaN are false, so such a row never swaps with its neighbour.
-                VorZeit = (Val(deletePunkte) / Val(Letzte))
-                ZeitAdd = Ini.WertLesen("Platz" & Delete + 1, "Zeit", "", 1024)
-                Spieler = Ini.WertLesen("Platz" & Delete + 1, "Punkte", "", 1024)
-                NachName = Ini.WertLesen("Platz" & Delete + 1, "Name", "", 1024)
-                Letzte = ZeitAdd
-                StringPos = InStr(Letzte, ",")
-                If StringPos <> 0 Then Mid(Letzte, StringPos, 1) = "."
-                NachZeit = (Val(Spieler) / Val(Letzte))
-                If NachZeit > VorZeit Then
-                    Ini.WertSchreiben("Platz" & Delete, "Zeit", ZeitAdd)
-                    Ini.WertSchreiben("Platz" & Delete, "Punkte", Spieler)
-                    Ini.WertSchreiben("Platz" & Delete, "Name", NachName)
-                    Ini.WertSchreiben("Platz" & Delete + 1, "Zeit", deleteZeit)
-                    Ini.WertSchreiben("Platz" & Delete + 1, "Punkte", deletePunkte)
-                    Ini.WertSchreiben("Platz" & Delete + 1, "Name", deleteName)
+                VorQuote = Val(VorPunkte) / Val(ZeitText)
+                NachZeit = Ini.WertLesen("Platz" & Platz + 1, "Zeit", "", 1024)
+                NachPunkte = Ini.WertLesen("Platz" & Platz + 1, "Punkte", "", 1024)
+                NachName = Ini.WertLesen("Platz" & Platz + 1, "Name", "", 1024)
+                ZeitText = NachZeit
+                StringPos = InStr(ZeitText, ",")
+                If StringPos <> 0 Then Mid(ZeitText, StringPos, 1) = "."
+                NachQuote = Val(NachPunkte) / Val(ZeitText)
+                If NachQuote > VorQuote Then
+                    Ini.WertSchreiben("Platz" & Platz, "Zeit", NachZeit)
+                    Ini.WertSchreiben("Platz" & Platz, "Punkte", NachPunkte)
+                    Ini.WertSchreiben("Platz" & Platz, "Name", NachName)
+                    Ini.WertSchreiben("Platz" & Platz + 1, "Zeit", VorZeit)
+                    Ini.WertSchreiben("Platz" & Platz + 1, "Punkte", VorPunkte)
+                    Ini.WertSchreiben("Platz" & Platz + 1, "Name", VorName)
                 End If
             Next
         Next
