@@ -451,36 +451,35 @@ Public Class Hauptfenster
     End Sub
     Sub SpielStandAnzeigen()
         ListView1.Items.Clear()
-        Dim Ende As String
-        Dim SL As Integer
-        Dim Schreiben As Integer
-        Dim Spieler As String
+        Dim ZeitText As String
+        Dim PlatzPunkte As Integer
+        Dim Platz As Integer
+        Dim PlatzName As String
         Dim Max As Integer
         Dim Start As Integer
         Dim Pos As Integer
         Ini.Pfad = My.Application.Info.DirectoryPath & "\data\Savegame.ini"
         Max = Val(Ini.WertLesen("Spielstände", "Max", "", 1024))
-        For Schreiben = 1 To Max
-            ListView1.Items.Add(Schreiben)
-            Spieler = Ini.WertLesen("Platz" & Schreiben, "Name", "", 1024)
+        For Platz = 1 To Max
+            ListView1.Items.Add(Platz)
+            PlatzName = Ini.WertLesen("Platz" & Platz, "Name", "", 1024)
 
-            ListView1.Items(Schreiben - 1).SubItems.Add(Spieler)
-            ' Me.Spieler is the player count; the local Spieler holds a name.
-            For Start = 1 To Me.Spieler + Gegner
+            ListView1.Items(Platz - 1).SubItems.Add(PlatzName)
+            For Start = 1 To Spieler + Gegner
                 ' Rows of players in this game take their seat colour as background.
-                If Spielerdaten(Start).Name = Spieler Then ListView1.Items(Schreiben - 1).BackColor = Spielerdaten(Start).Farbe
+                If Spielerdaten(Start).Name = PlatzName Then ListView1.Items(Platz - 1).BackColor = Spielerdaten(Start).Farbe
             Next
-            SL = Val(Ini.WertLesen("Platz" & Schreiben, "Punkte", "", 1024))
-            ListView1.Items(Schreiben - 1).SubItems.Add(SL)
-            Ende = Ini.WertLesen("Platz" & Schreiben, "Zeit", "", 1024)
-            Pos = InStr(Ende, ",")
-            If Pos <> 0 Then Mid(Ende, Pos, 1) = "."
+            PlatzPunkte = Val(Ini.WertLesen("Platz" & Platz, "Punkte", "", 1024))
+            ListView1.Items(Platz - 1).SubItems.Add(PlatzPunkte)
+            ZeitText = Ini.WertLesen("Platz" & Platz, "Zeit", "", 1024)
+            Pos = InStr(ZeitText, ",")
+            If Pos <> 0 Then Mid(ZeitText, Pos, 1) = "."
 
-            ListView1.Items(Schreiben - 1).SubItems.Add(RestZeit(0, Val(Ende)))
+            ListView1.Items(Platz - 1).SubItems.Add(RestZeit(0, Val(ZeitText)))
             ' This shows points per second. Zeit is stored in days, so it is multiplied by 86400.
             ' Example: 30 points in 0.001 days (86.4 s) give about 0.35.
-            ListView1.Items(Schreiben - 1).SubItems.Add(SL / (Val(Ende) * 86400))
-            ListView1.Items(Schreiben - 1).ForeColor = PlatzFarbe(Schreiben, Max)
+            ListView1.Items(Platz - 1).SubItems.Add(PlatzPunkte / (Val(ZeitText) * 86400))
+            ListView1.Items(Platz - 1).ForeColor = PlatzFarbe(Platz, Max)
         Next
     End Sub
     ''' <summary>
