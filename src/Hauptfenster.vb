@@ -490,7 +490,7 @@ Public Class Hauptfenster
     Function PlatzFarbe(Von As Integer, Max As Integer) As Drawing.Color
         Dim GruenFarbe As Drawing.Color = Drawing.Color.Green
         Dim GelbFarbe As Drawing.Color = Drawing.Color.Yellow
-        Dim RedFarbe As Drawing.Color = Drawing.Color.Red
+        Dim RotFarbe As Drawing.Color = Drawing.Color.Red
         Dim Diff As Integer
         Dim R As Integer
         Dim G As Integer
@@ -500,11 +500,11 @@ Public Class Hauptfenster
                 PlatzFarbe = GelbFarbe
             Case 2
                 If Von = 1 Then PlatzFarbe = GruenFarbe
-                If Von = 2 Then PlatzFarbe = RedFarbe
+                If Von = 2 Then PlatzFarbe = RotFarbe
             Case 3
                 If Von = 1 Then PlatzFarbe = GruenFarbe
                 If Von = 2 Then PlatzFarbe = GelbFarbe
-                If Von = 3 Then PlatzFarbe = RedFarbe
+                If Von = 3 Then PlatzFarbe = RotFarbe
             Case Else
                 If Max Mod 2 = 0 Then
                     If Von - 1 < Max / 2 Then
@@ -516,16 +516,16 @@ Public Class Hauptfenster
                         B = CInt(GruenFarbe.B + (Diff / (Max - 1)) * ((Von - 1) * 2))
                         PlatzFarbe = Drawing.Color.FromArgb(255, R, G, B)
                     Else
-                        Diff = CByte(RedFarbe.R - GelbFarbe.R)
+                        Diff = CByte(RotFarbe.R - GelbFarbe.R)
                         R = CInt(GelbFarbe.R + (Diff / (Max - 1)) * ((Max - (Von - 1) - 1) * 2))
                         ' Red's green channel is below yellow's, and a negative difference does
                         ' not fit CByte. It is therefore computed in the Integer G and then taken
                         ' as 255 − G.
-                        G = RedFarbe.G
+                        G = RotFarbe.G
                         Diff = G - GelbFarbe.G
                         G = CInt(GelbFarbe.G + (Diff / (Max - 1)) * ((Max - (Von - 1) - 1) * 2))
                         G = 255 - G
-                        Diff = CByte(RedFarbe.B - GelbFarbe.B)
+                        Diff = CByte(RotFarbe.B - GelbFarbe.B)
                         B = CInt(GelbFarbe.B + (Diff / (Max - 1)) * ((Max - (Von - 1) - 1) * 2))
                         PlatzFarbe = Drawing.Color.FromArgb(255, R, G, B)
                     End If
@@ -542,13 +542,13 @@ Public Class Hauptfenster
                     ElseIf Von = Int(Max / 2) + 1 Then
                         PlatzFarbe = GelbFarbe
                     Else
-                        Diff = CByte(RedFarbe.R - GelbFarbe.R)
+                        Diff = CByte(RotFarbe.R - GelbFarbe.R)
                         R = CInt(GelbFarbe.R + Diff / Int(Max / 2) * (Max - (Von - 1) - 1))
-                        G = RedFarbe.G
+                        G = RotFarbe.G
                         Diff = G - GelbFarbe.G
                         G = CInt(GelbFarbe.G + Diff / Int(Max / 2) * (Max - (Von - 1) - 1))
                         G = 255 - G
-                        Diff = CByte(RedFarbe.B - GelbFarbe.B)
+                        Diff = CByte(RotFarbe.B - GelbFarbe.B)
                         B = CInt(GelbFarbe.B + Diff / Int(Max / 2) * (Max - (Von - 1) - 1))
                         PlatzFarbe = Drawing.Color.FromArgb(255, R, G, B)
                     End If
