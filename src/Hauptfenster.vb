@@ -508,47 +508,47 @@ Public Class Hauptfenster
             Case Else
                 If Max Mod 2 = 0 Then
                     If Von - 1 < Max / 2 Then
-                        Diff = CByte(GelbFarbe.R - GruenFarbe.R)
+                        Diff = GelbFarbe.R - GruenFarbe.R
                         R = CInt(GruenFarbe.R + (Diff / (Max - 1)) * ((Von - 1) * 2))
-                        Diff = CByte(GelbFarbe.G - GruenFarbe.G)
+                        Diff = GelbFarbe.G - GruenFarbe.G
                         G = CInt(GruenFarbe.G + (Diff / (Max - 1)) * ((Von - 1) * 2))
-                        Diff = CByte(GelbFarbe.B - GruenFarbe.B)
+                        Diff = GelbFarbe.B - GruenFarbe.B
                         B = CInt(GruenFarbe.B + (Diff / (Max - 1)) * ((Von - 1) * 2))
                         PlatzFarbe = Drawing.Color.FromArgb(255, R, G, B)
                     Else
-                        Diff = CByte(RotFarbe.R - GelbFarbe.R)
+                        Diff = RotFarbe.R - GelbFarbe.R
                         R = CInt(GelbFarbe.R + (Diff / (Max - 1)) * ((Max - (Von - 1) - 1) * 2))
                         ' Red's green channel is below yellow's, and a negative difference does
-                        ' not fit CByte. It is therefore computed in the Integer G and then taken
+                        ' not fit a Byte. It is therefore computed in the Integer G and then taken
                         ' as 255 − G.
                         G = RotFarbe.G
                         Diff = G - GelbFarbe.G
                         G = CInt(GelbFarbe.G + (Diff / (Max - 1)) * ((Max - (Von - 1) - 1) * 2))
                         G = 255 - G
-                        Diff = CByte(RotFarbe.B - GelbFarbe.B)
+                        Diff = RotFarbe.B - GelbFarbe.B
                         B = CInt(GelbFarbe.B + (Diff / (Max - 1)) * ((Max - (Von - 1) - 1) * 2))
                         PlatzFarbe = Drawing.Color.FromArgb(255, R, G, B)
                     End If
 
                 Else
                     If Von < Max / 2 Then
-                        Diff = CByte(GelbFarbe.R - GruenFarbe.R)
+                        Diff = GelbFarbe.R - GruenFarbe.R
                         R = CInt(GruenFarbe.R + Diff / Int(Max / 2) * (Von - 1))
-                        Diff = CByte(GelbFarbe.G - GruenFarbe.G)
+                        Diff = GelbFarbe.G - GruenFarbe.G
                         G = CInt(GruenFarbe.G + Diff / Int(Max / 2) * (Von - 1))
-                        Diff = CByte(GelbFarbe.B - GruenFarbe.B)
+                        Diff = GelbFarbe.B - GruenFarbe.B
                         B = CInt(GruenFarbe.B + Diff / Int(Max / 2) * (Von - 1))
                         PlatzFarbe = Drawing.Color.FromArgb(255, R, G, B)
                     ElseIf Von = Int(Max / 2) + 1 Then
                         PlatzFarbe = GelbFarbe
                     Else
-                        Diff = CByte(RotFarbe.R - GelbFarbe.R)
+                        Diff = RotFarbe.R - GelbFarbe.R
                         R = CInt(GelbFarbe.R + Diff / Int(Max / 2) * (Max - (Von - 1) - 1))
                         G = RotFarbe.G
                         Diff = G - GelbFarbe.G
                         G = CInt(GelbFarbe.G + Diff / Int(Max / 2) * (Max - (Von - 1) - 1))
                         G = 255 - G
-                        Diff = CByte(RotFarbe.B - GelbFarbe.B)
+                        Diff = RotFarbe.B - GelbFarbe.B
                         B = CInt(GelbFarbe.B + Diff / Int(Max / 2) * (Max - (Von - 1) - 1))
                         PlatzFarbe = Drawing.Color.FromArgb(255, R, G, B)
                     End If
