@@ -268,7 +268,7 @@ Public Class Hauptfenster
                 RestString = Großbuchstaben(RestWort)
                 BuchstabeImText = False
                 For Start = 1 To Len(RestString)
-                    If Großbuchstaben(e.KeyChar) = Mid((RestString), Start, 1) Then
+                    If Großbuchstaben(e.KeyChar) = Mid(RestString, Start, 1) Then
                         BuchstabeImText = True
                         ' Every occurrence scores. Guessing "E" in a word with two E's adds 2,
                         ' while a miss on "Q" subtracts 10 once.
@@ -655,7 +655,7 @@ Public Class Hauptfenster
         RestString = Großbuchstaben(RestWort)
         BuchstabeImText = False
         For Start = 1 To Len(RestString)
-            If Großbuchstaben(Zeichen) = Mid((RestString), Start, 1) Then
+            If Großbuchstaben(Zeichen) = Mid(RestString, Start, 1) Then
                 BuchstabeImText = True
                 Punkte += BuchstabenWert(Zeichen)
                 Mid(RateWort, Start, 1) = Mid(RestWort, Start, 1)
@@ -719,7 +719,7 @@ Public Class Hauptfenster
             RestString = Großbuchstaben(RestWort)
             BuchstabeImText = False
             For Start = 1 To Len(RestString)
-                If Großbuchstaben(Zeichen) = Mid((RestString), Start, 1) Then
+                If Großbuchstaben(Zeichen) = Mid(RestString, Start, 1) Then
                     BuchstabeImText = True
                     Punkte += BuchstabenWert(Zeichen)
                     Mid(RateWort, Start, 1) = Mid(RestWort, Start, 1)
