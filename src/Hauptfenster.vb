@@ -700,21 +700,21 @@ Public Class Hauptfenster
     Public Sub TasteDrücken(sender As Object, e As EventArgs)
         Dim Zeichen As Char
         Dim Start As Integer
-        Dim Finger As Integer
+        Dim TastenNr As Integer
         Dim RestString As String
         Dim BuchstabeImText As Boolean
         For Start = 1 To 37
             ' This finds the index of the clicked label. Only gray, unused keys act.
             If sender Is Tasten(Start) Then
-                Finger = Start
+                TastenNr = Start
                 Exit For
             End If
         Next
 
-        If Tasten(Finger).BackColor = Color.Gray Then
+        If Tasten(TastenNr).BackColor = Color.Gray Then
 
             ' The first character of the key's text is the guess.
-            Zeichen = CChar(Tasten(Finger).Text)
+            Zeichen = CChar(Tasten(TastenNr).Text)
 
             RestString = Großbuchstaben(RestWort)
             BuchstabeImText = False
